@@ -250,6 +250,11 @@ Public Class Toolbox
         ' Open the release notes
         Dim proc As Process = New Process()
         proc.StartInfo.FileName = "Release Notes.doc"
+        ' Mono never hands a document to the desktop's viewer, so there it goes to xdg-open.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            proc.StartInfo.Arguments = Chr(34) & proc.StartInfo.FileName & Chr(34)
+            proc.StartInfo.FileName = "xdg-open"
+        End If
         proc.Start()
     End Sub
 End Class
