@@ -12,6 +12,7 @@ Public Class Toolbox
 
     Declare Function ExtractIconEx Lib "shell32.dll" Alias "ExtractIconExA" (ByVal lpszFile As String, ByVal nIconIndex As Integer, ByRef phiconLarge As Integer, ByRef phiconSmall As Integer, ByVal nIcons As Long) As Integer
     Declare Function ExtractIcon Lib "shell32.dll" Alias "ExtractIconA" (ByVal hInst As Integer, ByVal lpszExeFileName As String, ByVal nIconIndex As Integer) As Integer
+    Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Integer
 
     '
     ' Sub to add the registered program if it exists in the registry to the listview
@@ -52,13 +53,15 @@ Public Class Toolbox
         Dim mBitmap As Bitmap
 
         hIcon = Me.Handle
-        ' ExtractIcon returns zero when the file yields no icon.
+        ' ExtractIcon returns zero when the file yields no icon, and 1 when it is not an
+        ' executable, DLL or icon file.
         i = ExtractIcon(hIcon.ToInt32, Path, 0)   ' Index 0. (i.e.: first icon)
 
-        If i > 0 Then
+        If i > 1 Then
             hIcon = New IntPtr(i)
             mIcon = System.Drawing.Icon.FromHandle(hIcon)
             mBitmap = mIcon.ToBitmap
+            DestroyIcon(hIcon)
             largeImageList1.Images.Add(mBitmap)
             smallImageList1.Images.Add(mBitmap)
             ' Both image lists get each bitmap together, so the same index points to the same icon
@@ -80,7 +83,7 @@ Public Class Toolbox
         Dim regapp As String
 
         'try getting last view state from registry
-        myView = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\DRABETEC\Toolbox", "View", 0)
+        myView = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\DRABETEC\Toolbox", "View", 0)
 
         ' myView holds the stored value here, so Uncheck_Previous_View inside each view routine
         ' clears nothing yet.
@@ -103,10 +106,12 @@ Public Class Toolbox
         End If
 
         ' Get a list of the registerd applications from the Toolbox key
-        Dim rkey As RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(TOOLBOX_REG, True)
+        Dim rkey As RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey(TOOLBOX_REG)
+        If rkey Is Nothing Then Exit Sub
         For Each regapp In rkey.GetSubKeyNames
             FindProgramAndAdd(regapp)
         Next regapp
+        rkey.Close()
     End Sub
 
     '
@@ -171,6 +176,7 @@ Public Class Toolbox
 
         mouse = ListView1.PointToClient(Cursor.Position)
         lvi = ListView1.GetItemAt(mouse.X, mouse.Y)
+        If lvi Is Nothing Then Exit Sub
         cmdline = ""
 
 
@@ -242,8 +248,8 @@ Public Class Toolbox
     End Sub
 
     Public Sub Form1_Closing(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' The View enum is saved as a DWord and read back into myView on the next load.
-        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\DRABETEC\Toolbox", "View", ListView1.View, Microsoft.Win32.RegistryValueKind.DWord)
+        ' The View enum is saved as a DWord for the user and read back into myView on the next load.
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DRABETEC\Toolbox", "View", ListView1.View, Microsoft.Win32.RegistryValueKind.DWord)
     End Sub
 
     Private Sub ReadReleaseNotesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReadReleaseNotesToolStripMenuItem.Click

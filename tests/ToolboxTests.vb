@@ -7,12 +7,14 @@ Public Class ToolboxTests
 
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "toolbox-tests")
     Private ReadOnly toolboxKey As RegistryKey
+    Private ReadOnly userKey As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\DRABETEC\Toolbox")
 
     Public Sub New()
         ' Mono reads MONO_REGISTRY_PATH once, when the registry is first used.
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Path.GetTempPath(), "toolbox-tests-registry"))
         Registry.LocalMachine.DeleteSubKeyTree("Software\DRABETEC\Toolbox", False)
         toolboxKey = Registry.LocalMachine.CreateSubKey("Software\DRABETEC\Toolbox")
+        userKey.DeleteValue("View", False)
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
         Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
@@ -59,9 +61,9 @@ Public Class ToolboxTests
         Assert.Equal(expected, found)
     End Sub
 
-    ' The Toolbox finds the double-clicked item under the mouse.
+    ' The Toolbox finds the double-clicked item under the mouse; Nothing double-clicks below the items.
     Private Sub DoubleClick(ByVal form As Toolbox, ByVal item As ListViewItem)
-        Dim bounds As Rectangle = item.Bounds
+        Dim bounds As Rectangle = If(item Is Nothing, New Rectangle(0, form.ListView1.ClientSize.Height - 2, 2, 2), item.Bounds)
         Cursor.Position = form.ListView1.PointToScreen(New Point(bounds.X + bounds.Width \ 2, bounds.Y + bounds.Height \ 2))
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ListView1, {EventArgs.Empty})
     End Sub
@@ -94,6 +96,14 @@ Public Class ToolboxTests
     End Sub
 
     <Fact>
+    Public Sub ListsNothingWithoutTheToolboxKey()
+        Registry.LocalMachine.DeleteSubKeyTree("Software\DRABETEC\Toolbox")
+        Dim form As Toolbox = Start()
+        Assert.True(form.Visible)
+        Assert.Empty(form.ListView1.Items)
+    End Sub
+
+    <Fact>
     Public Sub ViewMenuSetsTheViewAndQuitKeepsIt()
         Dim form As Toolbox = Start()
         Dim items = {form.TilesToolStripMenuItem, form.LargeIconsToolStripMenuItem, form.ListToolStripMenuItem, form.DetailsToolStripMenuItem1}
@@ -106,12 +116,14 @@ Public Class ToolboxTests
 
         form.QuitToolStripMenuItem.PerformClick()
         Assert.True(form.IsDisposed)
+        ' The view is the user's own: a standard user may not write to the machine's key.
+        Assert.Null(toolboxKey.GetValue("View"))
         form = Start()
         Assert.Equal(View.Details, form.ListView1.View)
         Assert.True(form.DetailsToolStripMenuItem1.Checked)
 
         form.Dispose()
-        toolboxKey.SetValue("View", CInt(View.SmallIcon))
+        userKey.SetValue("View", CInt(View.SmallIcon))
         form = Start()
         Assert.Equal(View.LargeIcon, form.ListView1.View)
         Assert.True(form.LargeIconsToolStripMenuItem.Checked)
@@ -121,6 +133,7 @@ Public Class ToolboxTests
     Public Sub DoubleClickStartsAPlainEntry()
         AddEntry("tool", 1, "Tool", MakeProgram("tool"))
         Dim form As Toolbox = Start()
+        DoubleClick(form, Nothing)
         DoubleClick(form, form.ListView1.Items(0))
         AssertRan("tool", vbLf)
     End Sub
