@@ -92,7 +92,7 @@ Public Class Toolbox
             LargeIconsToolStripMenuItem.Checked = True
         ElseIf myView = View.Details Then
             View_Details()
-            DetailsToolStripMenuItem1.Checked = True
+            DetailsToolStripMenuItem.Checked = True
         ElseIf myView = View.List Then
             View_List()
             ListToolStripMenuItem.Checked = True
@@ -121,7 +121,7 @@ Public Class Toolbox
         If myView = View.LargeIcon Then
             LargeIconsToolStripMenuItem.Checked = False
         ElseIf myView = View.Details Then
-            DetailsToolStripMenuItem1.Checked = False
+            DetailsToolStripMenuItem.Checked = False
         ElseIf myView = View.List Then
             ListToolStripMenuItem.Checked = False
         ElseIf myView = View.Tile Then
@@ -215,7 +215,7 @@ Public Class Toolbox
         View_LargeIcons()
     End Sub
 
-    Public Sub TileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TilesToolStripMenuItem.Click
+    Public Sub TilesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TilesToolStripMenuItem.Click
         View_Tiles()
     End Sub
 
@@ -223,11 +223,11 @@ Public Class Toolbox
         View_List()
     End Sub
 
-    Public Sub DetailsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsToolStripMenuItem1.Click
+    Public Sub DetailsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsToolStripMenuItem.Click
         View_Details()
     End Sub
 
-    Public Sub AboutToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem1.Click
+    Public Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
         View_About()
     End Sub
 

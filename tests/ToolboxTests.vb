@@ -106,7 +106,7 @@ Public Class ToolboxTests
     <Fact>
     Public Sub ViewMenuSetsTheViewAndQuitKeepsIt()
         Dim form As Toolbox = Start()
-        Dim items = {form.TilesToolStripMenuItem, form.LargeIconsToolStripMenuItem, form.ListToolStripMenuItem, form.DetailsToolStripMenuItem1}
+        Dim items = {form.TilesToolStripMenuItem, form.LargeIconsToolStripMenuItem, form.ListToolStripMenuItem, form.DetailsToolStripMenuItem}
         Dim views = {View.Tile, View.LargeIcon, View.List, View.Details}
         For i As Integer = 0 To 3
             items(i).PerformClick()
@@ -120,7 +120,7 @@ Public Class ToolboxTests
         Assert.Null(toolboxKey.GetValue("View"))
         form = Start()
         Assert.Equal(View.Details, form.ListView1.View)
-        Assert.True(form.DetailsToolStripMenuItem1.Checked)
+        Assert.True(form.DetailsToolStripMenuItem.Checked)
 
         form.Dispose()
         userKey.SetValue("View", CInt(View.SmallIcon))
@@ -170,7 +170,7 @@ Public Class ToolboxTests
 
     <Fact>
     Public Sub AboutShowsTheAboutForm()
-        Start().AboutToolStripMenuItem1.PerformClick()
+        Start().AboutToolStripMenuItem.PerformClick()
         Dim about As About = Application.OpenForms.OfType(Of About)().Single()
         Assert.True(about.Visible)
         Assert.Equal("About DRABETEC Toolbox", about.Text)
