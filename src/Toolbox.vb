@@ -5,7 +5,7 @@ Public Class Toolbox
     Dim myView As Integer
     Private Const TOOLBOX_REG As String = "Software\DRABETEC\Toolbox"
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Toolbox_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Setup Custom ListView
         CreateMyListView()
     End Sub
@@ -247,7 +247,7 @@ Public Class Toolbox
         Me.Close()
     End Sub
 
-    Public Sub Form1_Closing(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Public Sub Toolbox_FormClosing(ByVal Sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The View enum is saved as a DWord for the user and read back into myView on the next load.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\DRABETEC\Toolbox", "View", ListView1.View, Microsoft.Win32.RegistryValueKind.DWord)
     End Sub
