@@ -52,10 +52,9 @@ Public Class Toolbox
         Dim mIcon As Icon
         Dim mBitmap As Bitmap
 
-        hIcon = Me.Handle
         ' ExtractIcon returns zero when the file yields no icon, and 1 when it is not an
         ' executable, DLL or icon file.
-        i = ExtractIcon(hIcon.ToInt32, Path, 0)   ' Index 0. (i.e.: first icon)
+        i = ExtractIcon(Me.Handle.ToInt32, Path, 0)   ' Index 0. (i.e.: first icon)
 
         If i > 1 Then
             hIcon = New IntPtr(i)
