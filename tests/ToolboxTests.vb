@@ -1,6 +1,6 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The Toolbox's jobs through its real form, in a registry folder and a current folder of the tests'
+' What the Toolbox does, through its real form, in a registry folder and a current folder of the tests'
 ' own. The programs that the Toolbox starts are scripts there that write down their arguments.
 Public Class ToolboxTests
     Implements IDisposable
